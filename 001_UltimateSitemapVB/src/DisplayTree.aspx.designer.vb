@@ -71,7 +71,7 @@ Partial Public Class DisplayTree
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents us As Global.Bellevia.WebControls.UltimateSitemap
+    Protected WithEvents us As Global.Karamasoft.WebControls.UltimateSitemap
 
     '''<summary>
     '''ddlTreeFolderLeafImage control.

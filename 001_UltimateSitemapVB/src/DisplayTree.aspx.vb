@@ -53,13 +53,13 @@ Public Class DisplayTree
 		' The comparison is case-sensitive. Text that matches no case leaves TreeFolderDisplay as
 		' it was.
 		If ddlTreeFolderDisplay.SelectedItem.Text = "ShowNoImages" Then
-			us.TreeFolderDisplay = Bellevia.WebControls.UltimateSitemap.TreeFolderDisplayEnum.ShowNoImages
+			us.TreeFolderDisplay = Karamasoft.WebControls.UltimateSitemap.TreeFolderDisplayEnum.ShowNoImages
 		ElseIf ddlTreeFolderDisplay.SelectedItem.Text = "ShowFolderOnly" Then
-			us.TreeFolderDisplay = Bellevia.WebControls.UltimateSitemap.TreeFolderDisplayEnum.ShowFolderOnly
+			us.TreeFolderDisplay = Karamasoft.WebControls.UltimateSitemap.TreeFolderDisplayEnum.ShowFolderOnly
 		ElseIf ddlTreeFolderDisplay.SelectedItem.Text = "ShowLeafOnly" Then
-			us.TreeFolderDisplay = Bellevia.WebControls.UltimateSitemap.TreeFolderDisplayEnum.ShowLeafOnly
+			us.TreeFolderDisplay = Karamasoft.WebControls.UltimateSitemap.TreeFolderDisplayEnum.ShowLeafOnly
 		ElseIf ddlTreeFolderDisplay.SelectedItem.Text = "ShowFolderAndLeaf" Then
-			us.TreeFolderDisplay = Bellevia.WebControls.UltimateSitemap.TreeFolderDisplayEnum.ShowFolderAndLeaf
+			us.TreeFolderDisplay = Karamasoft.WebControls.UltimateSitemap.TreeFolderDisplayEnum.ShowFolderAndLeaf
 		End If
 	End Sub
 
@@ -84,11 +84,11 @@ Public Class DisplayTree
 	Private Sub ddlTreeJunctionDisplay_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddlTreeJunctionDisplay.SelectedIndexChanged
 		' Text that matches no case leaves TreeJunctionDisplay as it was.
 		If ddlTreeJunctionDisplay.SelectedItem.Text = "ShowNoImages" Then
-			us.TreeJunctionDisplay = Bellevia.WebControls.UltimateSitemap.TreeJunctionDisplayEnum.ShowNoImages
+			us.TreeJunctionDisplay = Karamasoft.WebControls.UltimateSitemap.TreeJunctionDisplayEnum.ShowNoImages
 		ElseIf ddlTreeJunctionDisplay.SelectedItem.Text = "ShowPlusMinusOnly" Then
-			us.TreeJunctionDisplay = Bellevia.WebControls.UltimateSitemap.TreeJunctionDisplayEnum.ShowPlusMinusOnly
+			us.TreeJunctionDisplay = Karamasoft.WebControls.UltimateSitemap.TreeJunctionDisplayEnum.ShowPlusMinusOnly
 		ElseIf ddlTreeJunctionDisplay.SelectedItem.Text = "ShowPlusMinusWithLines" Then
-			us.TreeJunctionDisplay = Bellevia.WebControls.UltimateSitemap.TreeJunctionDisplayEnum.ShowPlusMinusWithLines
+			us.TreeJunctionDisplay = Karamasoft.WebControls.UltimateSitemap.TreeJunctionDisplayEnum.ShowPlusMinusWithLines
 		End If
 	End Sub
 

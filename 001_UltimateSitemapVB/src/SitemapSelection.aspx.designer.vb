@@ -17,7 +17,7 @@ Partial Public Class SitemapSelection
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents us As Global.Bellevia.WebControls.UltimateSitemap
+    Protected WithEvents us As Global.Karamasoft.WebControls.UltimateSitemap
 
     '''<summary>
     '''ddlStartingNodeID control.

@@ -10,7 +10,7 @@ Partial Public Class TableCellStyle
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents us As Bellevia.WebControls.UltimateSitemap
+    Protected WithEvents us As Karamasoft.WebControls.UltimateSitemap
 
     '''<summary>
     '''ddlTableCellHorizontalAlign control.

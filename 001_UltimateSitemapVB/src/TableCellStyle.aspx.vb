@@ -1,6 +1,6 @@
 Option Explicit On 
 Option Strict On
-Imports Bellevia.WebControls
+Imports Karamasoft.WebControls
 
 
 ''' <summary>

@@ -1,6 +1,6 @@
 Option Explicit On 
 Option Strict On
-Imports Bellevia.WebControls
+Imports Karamasoft.WebControls
 
 ''' <summary>
 ''' Demo page for separator settings. Colors are looked up by name and sizes are parsed as whole

@@ -1,0 +1,11 @@
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="UltimateSitemapVB.SitemapDataBinding" %>
+<%@ Register TagPrefix="kw" Namespace="Karamasoft.WebControls" Assembly="WebControls" %>
+<html>
+<head><title>Data binding</title><link rel="stylesheet" href="styles.css"></head>
+<body>
+<form runat="server">
+<h1>Data binding</h1>
+<kw:UltimateSitemap id="us" runat="server" />
+</form>
+</body>
+</html>

@@ -1,0 +1,53 @@
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="UltimateSitemapCS.DisplayTable" %>
+<%@ Register TagPrefix="kw" Namespace="Karamasoft.WebControls" Assembly="WebControls" %>
+<html>
+<head><title>Table display</title><link rel="stylesheet" href="styles.css"></head>
+<body>
+<form runat="server">
+<h1>Table display</h1>
+<p>Table format
+<asp:DropDownList id="ddlTableFormat" runat="server" AutoPostBack="True">
+  <asp:ListItem>FixedRows_FixedColumns</asp:ListItem>
+  <asp:ListItem>FixedRows_VariableColumns</asp:ListItem>
+  <asp:ListItem>FixedColumns_VariableRows</asp:ListItem>
+</asp:DropDownList></p>
+<p>Fill type
+<asp:DropDownList id="ddlTableFillType" runat="server" AutoPostBack="True">
+  <asp:ListItem>AutoFill</asp:ListItem>
+  <asp:ListItem>ManualFill</asp:ListItem>
+</asp:DropDownList></p>
+<p>Auto fill type
+<asp:DropDownList id="ddlTableAutoFillType" runat="server" AutoPostBack="True">
+  <asp:ListItem>RowWise</asp:ListItem>
+  <asp:ListItem>ColumnWise</asp:ListItem>
+</asp:DropDownList></p>
+<p>Row count
+<asp:DropDownList id="ddlRowCount" runat="server" AutoPostBack="True">
+  <asp:ListItem>1</asp:ListItem>
+  <asp:ListItem Selected="True">2</asp:ListItem>
+  <asp:ListItem>3</asp:ListItem>
+  <asp:ListItem>4</asp:ListItem>
+</asp:DropDownList></p>
+<p>Column count
+<asp:DropDownList id="ddlColumnCount" runat="server" AutoPostBack="True">
+  <asp:ListItem>1</asp:ListItem>
+  <asp:ListItem Selected="True">2</asp:ListItem>
+  <asp:ListItem>3</asp:ListItem>
+  <asp:ListItem>4</asp:ListItem>
+</asp:DropDownList></p>
+<p>Columns per row
+<asp:DropDownList id="ddlColumnsPerRow" runat="server" AutoPostBack="True" Enabled="False">
+  <asp:ListItem>1,3</asp:ListItem>
+  <asp:ListItem Selected="True">2,2</asp:ListItem>
+  <asp:ListItem>3,1</asp:ListItem>
+</asp:DropDownList></p>
+<p>Rows per column
+<asp:DropDownList id="ddlRowsPerColumn" runat="server" AutoPostBack="True" Enabled="False">
+  <asp:ListItem>1,3</asp:ListItem>
+  <asp:ListItem Selected="True">2,2</asp:ListItem>
+  <asp:ListItem>3,1</asp:ListItem>
+</asp:DropDownList></p>
+<kw:UltimateSitemap id="us" runat="server" XmlFile="sitemap.xml" TableFormat="FixedRows_FixedColumns" TableFillType="AutoFill" TableAutoFillType="RowWise" RowCount="2" ColumnCount="2" ColumnsPerRow="2,2" RowsPerColumn="2,2" TableBorder="1" />
+</form>
+</body>
+</html>

@@ -73,11 +73,18 @@ Public MustInherit Class SitemapControl
     End Function
 
     ''' <summary>
+    ''' An attribute with its value encoded, or nothing when the value is empty.
+    ''' </summary>
+    Friend Shared Function TextAttribute(ByVal name As String, ByVal value As String) As String
+        If value = "" Then Return ""
+        Return " " & name & "=""" & HttpUtility.HtmlAttributeEncode(value) & """"
+    End Function
+
+    ''' <summary>
     ''' An element holding text, with its class attribute when the class is not empty.
     ''' </summary>
     Friend Shared Function Element(ByVal tag As String, ByVal cssClass As String, ByVal attributes As String, ByVal html As String) As String
-        If cssClass <> "" Then attributes = " class=""" & HttpUtility.HtmlAttributeEncode(cssClass) & """" & attributes
-        Return "<" & tag & attributes & ">" & html & "</" & tag & ">"
+        Return "<" & tag & TextAttribute("class", cssClass) & attributes & ">" & html & "</" & tag & ">"
     End Function
 
     ''' <summary>
@@ -85,7 +92,7 @@ Public MustInherit Class SitemapControl
     ''' </summary>
     Friend Shared Function NodeHtml(ByVal node As SitemapNode, ByVal cssClass As String, ByVal asLink As Boolean) As String
         If asLink AndAlso node.Url <> "" Then
-            Return Element("a", cssClass, " href=""" & HttpUtility.HtmlAttributeEncode(node.Url) & """", HttpUtility.HtmlEncode(node.Text))
+            Return Element("a", cssClass, TextAttribute("href", node.Url), HttpUtility.HtmlEncode(node.Text))
         End If
         Return Element("span", cssClass, "", HttpUtility.HtmlEncode(node.Text))
     End Function

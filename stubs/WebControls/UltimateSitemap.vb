@@ -616,11 +616,6 @@ Public Class UltimateSitemap
         writer.Write(html.Append("</table>").ToString())
     End Sub
 
-    Private Shared Function TextAttribute(ByVal name As String, ByVal value As String) As String
-        If value = "" Then Return ""
-        Return " " & name & "=""" & HttpUtility.HtmlAttributeEncode(value) & """"
-    End Function
-
     Private Shared Function ColorAttribute(ByVal name As String, ByVal value As Color) As String
         If value.IsEmpty Then Return ""
         Return TextAttribute(name, ColorTranslator.ToHtml(value))

@@ -39,7 +39,8 @@ PIDS+=($!)
 VB_URL=http://127.0.0.1:$VB_PORT/
 CS_URL=http://127.0.0.1:$CS_PORT/
 for url in "${VB_URL}Samples.aspx" "${CS_URL}DisplayTable.aspx"; do
-  for _ in $(seq 120); do curl -sf -o /dev/null "$url" && break; sleep 1; done
+  for _ in $(seq 120); do curl -sf -o /dev/null "$url" && continue 2; sleep 1; done
+  echo "Not served after 120 s: $url" >&2; exit 1
 done
 echo "Visual Basic site: ${VB_URL}Samples.aspx"
 echo "C# site:           ${CS_URL}DisplayTable.aspx"

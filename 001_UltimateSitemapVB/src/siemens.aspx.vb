@@ -25,12 +25,12 @@ Public Class Siemens
 #End Region
 	
 	Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-		Dim x As String = Request.QueryString.Item("TreeExpandAll")
+		Dim expandAll As String = Request.QueryString.Item("TreeExpandAll")
 		' Only the exact texts "True" and "False" change the setting. A missing or other value
 		' keeps the markup setting.
-		If x = "True" Then
+		If expandAll = "True" Then
 			us.TreeExpandAll = True
-		ElseIf x = "False" Then
+		ElseIf expandAll = "False" Then
 			us.TreeExpandAll = False
 		End If
 	End Sub

@@ -592,6 +592,8 @@ Public Class UltimateSitemap
         Dim separatorCells As Integer = If(VerticalSeparatorWidth > 0, If(VerticalSeparatorSpacing > 0, 3, 1), 0)
         Dim span As Integer = columns + (columns - 1) * separatorCells
         Dim cellClass As String = If(TableCellCssClassOverride <> "", TableCellCssClassOverride, TableCellCssClass)
+        Dim cellAttributes As String = TextAttribute("height", TableCellHeight) & TextAttribute("width", TableCellWidth) & _
+            TextAttribute("align", TableCellHorizontalAlign.ToString().ToLower()) & TextAttribute("valign", TableCellVerticalAlign.ToString().ToLower())
         For row As Integer = 0 To rows - 1
             If row > 0 AndAlso HorizontalSeparatorHeight > 0 Then
                 Dim spacing As String = SeparatorRow(span, HorizontalSeparatorSpacing, SeparatorSpacingColor)
@@ -607,9 +609,7 @@ Public Class UltimateSitemap
                 For Each item As SitemapNode In grid(row, column)
                     RenderNode(items, item, 0, "", False)
                 Next
-                Dim attributes As String = TextAttribute("height", TableCellHeight) & TextAttribute("width", TableCellWidth) & _
-                    TextAttribute("align", TableCellHorizontalAlign.ToString().ToLower()) & TextAttribute("valign", TableCellVerticalAlign.ToString().ToLower())
-                html.Append(Element("td", cellClass, attributes, items.ToString()))
+                html.Append(Element("td", cellClass, cellAttributes, items.ToString()))
             Next
             html.Append("</tr>")
         Next
